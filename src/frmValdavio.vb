@@ -363,6 +363,14 @@ Public Class frmValdavio
                     str1list = s1.Split(" ")
                     str2list = s2.Split(" ")
                     If s1.Length > 0 And s2.Length > 0 Then
+                        ' s1 holds the original here; the workers take s1 as the modified text, as
+                        ' in the other modes, so the two texts trade places before they start.
+                        Dim original As String = s1
+                        s1 = s2
+                        s2 = original
+                        Dim originalWords() As String = str1list
+                        str1list = str2list
+                        str2list = originalWords
                         bgwCER.RunWorkerAsync()
                         bgwWER.RunWorkerAsync()
                         While Not bgwWERFinished

@@ -14,3 +14,23 @@ Module Pump
         End While
     End Sub
 End Module
+
+Module Dialogs
+    ''' <summary>
+    ''' Answers the modal dialogs as a user would: types fileName into a file dialog and presses
+    ''' Save, and presses OK on a message box. Dispose the timer when done.
+    ''' </summary>
+    Function AnswerDialogs(owner As Form, fileName As String) As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick,
+            Sub()
+                Dim d As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(o) o IsNot owner)
+                If d Is Nothing Then Return
+                Dim name As ComboBox = d.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                If name IsNot Nothing Then name.Text = fileName
+                d.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" Or b.Text = "OK").PerformClick()
+            End Sub
+        t.Start()
+        Return t
+    End Function
+End Module
