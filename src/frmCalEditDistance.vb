@@ -6,6 +6,7 @@ Public Class frmCalEditDistance
         ' Both texts are trimmed, so leading and trailing spaces and line breaks never count as
         ' edits.
         calculateCED(str1.Text.Trim(), str2.Text.Trim())
+        calculateWED(str1.Text.Trim(), str2.Text.Trim())
 
     End Sub
 
@@ -70,21 +71,21 @@ Public Class frmCalEditDistance
     End Sub
 
     Private Sub calculateWED(ByVal s1 As String, ByVal s2 As String)
-        InsertW = 0
-        RemoveW = 0
-        ReplaceW = 0
+        Insert = 0
+        Remove = 0
+        Replace = 0
         ' Consecutive spaces yield empty entries, and each one counts as a word.
         Dim s1a() As String = s1.Trim().Split(" ")
         Dim s2a() As String = s2.Trim().Split(" ")
 
         Dim dt As New DataTable
         '''''''''''''Input String'''''''''''''''''''''
-        For x As Integer = 0 To s1a.Length - 1
+        For x As Integer = 0 To s1a.Length
             dt.Columns.Add()
         Next
 
 
-        For y As Integer = 0 To s2a.Length - 1
+        For y As Integer = 0 To s2a.Length
             dt.Rows.Add()
         Next
         For x As Integer = 0 To dt.Rows.Count - 1
@@ -223,6 +224,9 @@ Public Class frmCalEditDistance
             Replace = 0
             ' A line without a tab makes sa(1) throw, which ends the whole run.
             Dim sa() As String = s12(i1).Trim.Split(vbTab)
+            ' The form's own table and BackTrack count the pair, on the form's thread, with the
+            ' edited text as s1 as in Calculate.
+            Me.Invoke(New Action(Of String, String)(AddressOf calculateCED), sa(1), sa(0))
             dt.Rows.Add()
             dt.Rows(dt.Rows.Count - 1)(0) = sa(0)
             dt.Rows(dt.Rows.Count - 1)(1) = sa(1)
@@ -240,7 +244,7 @@ Public Class frmCalEditDistance
         Dim strw As String = ""
         For j1 As Integer = 0 To dt.Rows.Count - 1
             ' strw starts with a line break that the Trim before writing drops.
-            strw = strw + vbCrLf & dt(j1)(0) & dt(j1)(1) & dt(j1)(2) & dt(j1)(3) & dt(j1)(4) & dt(j1)(5)
+            strw = strw + vbCrLf & dt(j1)(0) & vbTab & dt(j1)(1) & vbTab & dt(j1)(2) & vbTab & dt(j1)(3) & vbTab & dt(j1)(4) & vbTab & dt(j1)(5)
             SetLabelText_ThreadSafe(lblOutof, "OP Writing: " & (j1 + 1).ToString & "/" & dt.Rows.Count.ToString)
         Next
 
