@@ -348,6 +348,7 @@ Public Class frmValdavio
                 oreader = IO.File.OpenText(txtfilelist(i))
 
                 s1 = oreader.ReadToEnd.Trim
+                oreader.Close()
                 ' The counterpart path swaps the original folder for the modified one, so
                 ' X:\O\a.txt becomes X:\M\a.txt.
                 Dim modifiedFile As String = txtfilelist(i).Replace(txtOFolderPath, txtMFoderPath)
@@ -357,6 +358,7 @@ Public Class frmValdavio
                     Dim mreader As IO.StreamReader
                     mreader = IO.File.OpenText(txtfilelist(i).Replace(txtOFolderPath, txtMFoderPath))
                     s2 = mreader.ReadToEnd.Trim
+                    mreader.Close()
                     s1 = System.Text.RegularExpressions.Regex.Replace(s1.Trim, "\s+", " ")
                     s2 = System.Text.RegularExpressions.Regex.Replace(s2.Trim, "\s+", " ")
 
@@ -373,10 +375,12 @@ Public Class frmValdavio
                         str2list = originalWords
                         bgwCER.RunWorkerAsync()
                         bgwWER.RunWorkerAsync()
-                        While Not bgwWERFinished
+                        ' The flags are set inside DoWork, before each worker is free to start
+                        ' again for the next file, so the waits also last while it is busy.
+                        While Not bgwWERFinished Or bgwWER.IsBusy
 
                         End While
-                        While Not bgwCERFinished
+                        While Not bgwCERFinished Or bgwCER.IsBusy
 
                         End While
 
@@ -521,9 +525,11 @@ Public Class frmValdavio
                 ' The original file goes to s2 and the modified file to s1, the same roles as the
                 ' text boxes in text mode.
                 s2 = oreader.ReadToEnd.Trim
+                oreader.Close()
                 Dim mreader As IO.StreamReader
                 mreader = IO.File.OpenText(txtMFile.Text)
                 s1 = mreader.ReadToEnd.Trim
+                mreader.Close()
 
                 s1 = System.Text.RegularExpressions.Regex.Replace(s1.Trim, "\s+", " ")
                 s2 = System.Text.RegularExpressions.Regex.Replace(s2.Trim, "\s+", " ")
@@ -548,8 +554,9 @@ Public Class frmValdavio
                     Exit Sub
                 End If
 
-                cmdCalculateFiles.Enabled = True
             ElseIf Opt = 3 Then
+                ' The grid lets go of the table while bgw_DoWork fills it from its own thread.
+                dgv.DataSource = Nothing
                 ' The column order set here defines the indexes 0 to 10 that bgw_DoWork writes
                 ' into each row. Reordering or inserting a column shifts every value.
                 dtOP.Rows.Clear()
@@ -585,6 +592,13 @@ Public Class frmValdavio
             bgwWERFinished = False
             bgw.RunWorkerAsync()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The file button comes back only once bgw is free to start again.
+    ''' </summary>
+    Private Sub bgw_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgw.RunWorkerCompleted
+        cmdCalculateFiles.Enabled = True
     End Sub
 
     Private Sub lblFile_TextChanged(sender As Object, e As EventArgs) Handles lblFile.TextChanged
