@@ -222,8 +222,9 @@ Public Class frmCalEditDistance
             Insert = 0
             Remove = 0
             Replace = 0
-            ' A line without a tab makes sa(1) throw, which ends the whole run.
+            ' A blank line or a line without a tab holds no pair and is passed over.
             Dim sa() As String = s12(i1).Trim.Split(vbTab)
+            If sa.Length < 2 Then Continue For
             ' The form's own table and BackTrack count the pair, on the form's thread, with the
             ' edited text as s1 as in Calculate.
             Me.Invoke(New Action(Of String, String)(AddressOf calculateCED), sa(1), sa(0))
@@ -273,9 +274,8 @@ Public Class frmCalEditDistance
 
    
     Private Sub cmdFromFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFromFile.Click
-        ' Calling this while the worker is still busy throws, so a second click during a run
-        ' fails.
-        bgwFromFile.RunWorkerAsync()
+        ' A second click while the worker is still busy is ignored.
+        If Not bgwFromFile.IsBusy Then bgwFromFile.RunWorkerAsync()
 
 
     End Sub

@@ -21,10 +21,11 @@ Public Class CalEditDistanceTests
         Dim before As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
         Try
-            IO.File.WriteAllText("D:\Maithili\pText.txt", "kitten" & vbTab & "sitting" & vbCrLf & "flaw" & vbTab & "lawn" & vbCrLf)
+            IO.File.WriteAllText("D:\Maithili\pText.txt", "kitten" & vbTab & "sitting" & vbCrLf & vbCrLf & "flaw" & vbTab & "lawn" & vbCrLf)
             Using f As New frmCalEditDistance
                 f.Show()
                 f.cmdFromFile.PerformClick()
+                f.cmdFromFile.PerformClick() ' still working: ignored
                 WaitFor(Function() Not f.bgwFromFile.IsBusy)
             End Using
             Assert.Equal("kitten" & vbTab & "sitting" & vbTab & "3" & vbTab & "1" & vbTab & "0" & vbTab & "2" & vbCrLf &
