@@ -9,7 +9,7 @@ Public Class frmValdavio
     Dim PerformOn As String = ""
     Dim txtfilelist() As String
     Dim txtOFolderPath As String
-    Dim txtMFoderPath As String
+    Dim txtMFolderPath As String
     Dim Opt As Short
     ''' <summary>
     ''' In text and single-file mode s1 holds the modified text and s2 the original. Messages about
@@ -351,12 +351,12 @@ Public Class frmValdavio
                 oreader.Close()
                 ' The counterpart path swaps the original folder for the modified one, so
                 ' X:\O\a.txt becomes X:\M\a.txt.
-                Dim modifiedFile As String = txtfilelist(i).Replace(txtOFolderPath, txtMFoderPath)
+                Dim modifiedFile As String = txtfilelist(i).Replace(txtOFolderPath, txtMFolderPath)
                 Dim mfi As IO.FileInfo
                 mfi = New IO.FileInfo(modifiedFile)
                 If mfi.Exists Then
                     Dim mreader As IO.StreamReader
-                    mreader = IO.File.OpenText(txtfilelist(i).Replace(txtOFolderPath, txtMFoderPath))
+                    mreader = IO.File.OpenText(txtfilelist(i).Replace(txtOFolderPath, txtMFolderPath))
                     s2 = mreader.ReadToEnd.Trim
                     mreader.Close()
                     s1 = System.Text.RegularExpressions.Regex.Replace(s1.Trim, "\s+", " ")
@@ -391,8 +391,8 @@ Public Class frmValdavio
                         dtOP.Rows(dtOP.Rows.Count - 1)(1) = distanceChar
                         dtOP.Rows(dtOP.Rows.Count - 1)(2) = distanceWord
                         ' Rates are rounded to three decimals, so 0.12345 is stored as 0.123.
-                        dtOP.Rows(dtOP.Rows.Count - 1)(3) = Math.Round(EidtRateChar, 3)
-                        dtOP.Rows(dtOP.Rows.Count - 1)(4) = Math.Round(EidtRateWord, 3)
+                        dtOP.Rows(dtOP.Rows.Count - 1)(3) = Math.Round(EditRateChar, 3)
+                        dtOP.Rows(dtOP.Rows.Count - 1)(4) = Math.Round(EditRateWord, 3)
                         dtOP.Rows(dtOP.Rows.Count - 1)(5) = insertionsChar
                         dtOP.Rows(dtOP.Rows.Count - 1)(6) = deletionsChar
                         dtOP.Rows(dtOP.Rows.Count - 1)(7) = replacementsChar
@@ -578,7 +578,7 @@ Public Class frmValdavio
                 ' bgw_DoWork reads these fields, not the text boxes, when it builds the
                 ' counterpart paths.
                 txtOFolderPath = txtOFile.Text
-                txtMFoderPath = txtMFile.Text
+                txtMFolderPath = txtMFile.Text
                 txtfilelist = System.IO.Directory.GetFiles(txtOFolderPath, "*.txt", IO.SearchOption.TopDirectoryOnly)
                 ' An empty folder stops here, before bgw starts and before the grid is shown.
                 If txtfilelist.Length = 0 Then

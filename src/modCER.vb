@@ -6,7 +6,7 @@ Module modCER
     Public deletionsChar As Integer
     Public replacementsChar As Integer
 
-    Public EidtRateChar As Double
+    Public EditRateChar As Double
     Public CEROP As String
 
     Delegate Sub SetLabelText_Delegate(ByVal Label As Label, ByVal [text] As String)
@@ -37,7 +37,7 @@ Module modCER
         replacementsChar = 0
 
         distanceChar = LevenshteinDistance(str1, str2, insertionsChar, deletionsChar, replacementsChar, opt)
-        ' -2 marks out of memory and is copied into every count; EidtRateChar keeps its previous
+        ' -2 marks out of memory and is copied into every count; EditRateChar keeps its previous
         ' value.
         If distanceChar = -2 Then
             distanceChar = -2
@@ -49,12 +49,12 @@ Module modCER
         Else
             ' Rate is 0 to 1: 3 edits over strings of 10 and 8 characters give 0.3; two empty
             ' strings give NaN.
-            EidtRateChar = Math.Round(distanceChar / Math.Max(str1.Length, str2.Length), 3)
+            EditRateChar = Math.Round(distanceChar / Math.Max(str1.Length, str2.Length), 3)
             CEROP = "Character Edit Distance: " & distanceChar & vbCrLf & _
             "Insertions: " & insertionsChar & _
             "     Deletions: " & deletionsChar & _
             "     Replacements: " & replacementsChar & vbCrLf & _
-            "Character Edit Rate: " & EidtRateChar
+            "Character Edit Rate: " & EditRateChar
         End If
     End Sub
 

@@ -5,7 +5,7 @@ Module modWER
     Public deletionsWord As Integer
     Public replacementsWord As Integer
 
-    Public EidtRateWord As Double
+    Public EditRateWord As Double
     Public WEROP As String
 
     ''' <summary>
@@ -19,7 +19,7 @@ Module modWER
         replacementsWord = 0
 
         distanceWord = LevenshteinDistanceWords(str1, str2, insertionsWord, deletionsWord, replacementsWord)
-        ' -2 marks out of memory and is copied into every count; EidtRateWord keeps its previous
+        ' -2 marks out of memory and is copied into every count; EditRateWord keeps its previous
         ' value.
         If distanceWord = -2 Then
             distanceWord = -2
@@ -31,12 +31,12 @@ Module modWER
         Else
             ' Distance never exceeds the longer length, so the rate is 0 to 1: 3 edits over 10 and
             ' 8 words give 0.3. Both empty gives 0/0, which is NaN.
-            EidtRateWord = Math.Round(distanceWord / Math.Max(str1.Length, str2.Length), 3)
+            EditRateWord = Math.Round(distanceWord / Math.Max(str1.Length, str2.Length), 3)
             WEROP = "Word Edit Distance: " & distanceWord & vbCrLf & _
             "Insertions: " & insertionsWord & _
             "     Deletions: " & deletionsWord & _
             "     Replacements: " & replacementsWord & vbCrLf & _
-            "Word Edit Rate: " & EidtRateWord
+            "Word Edit Rate: " & EditRateWord
         End If
     End Sub
 

@@ -3,7 +3,7 @@ Public Class RuleTests
     Sub CharacterCountsSumToDistanceAndTheSecondTextIsTheSource()
         CER("kitten", "sitting", 0)
         Assert.Equal({3, 0, 1, 2}, {distanceChar, insertionsChar, deletionsChar, replacementsChar})
-        Assert.Equal(0.429, EidtRateChar)
+        Assert.Equal(0.429, EditRateChar)
         CER("abcd", "abc", 0)
         Assert.Equal({1, 1, 0, 0}, {distanceChar, insertionsChar, deletionsChar, replacementsChar})
     End Sub
@@ -12,7 +12,7 @@ Public Class RuleTests
     Sub WordCountsSumToDistanceAndTheSecondListIsTheSource()
         WER({"the", "cat"}, {"the", "dog", "sat", "down"})
         Assert.Equal({3, 0, 2, 1}, {distanceWord, insertionsWord, deletionsWord, replacementsWord})
-        Assert.Equal(0.75, EidtRateWord)
+        Assert.Equal(0.75, EditRateWord)
         WER({"a", "b", "c"}, {"b"})
         Assert.Equal({2, 2, 0, 0}, {distanceWord, insertionsWord, deletionsWord, replacementsWord})
     End Sub
