@@ -39,9 +39,6 @@ Public Class frmCalEditDistance
                     dt.Rows(x)(y) = Val(dt.Rows(x - 1)(y)) + 1 ' Increment 1 for Rmoveing and adding Character
 
                 Else
-                    Dim a As Char = s1.Chars(y - 1)
-                    Dim b As Char = s2.Chars(x - 1)
-
                     If s1.Chars(y - 1) = s2.Chars(x - 1) Then '' No Insertion Remove replace
                         dt.Rows(x)(y) = dt.Rows(x - 1)(y - 1)
 

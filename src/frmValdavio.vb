@@ -356,7 +356,7 @@ Public Class frmValdavio
                 mfi = New IO.FileInfo(modifiedFile)
                 If mfi.Exists Then
                     Dim mreader As IO.StreamReader
-                    mreader = IO.File.OpenText(txtfilelist(i).Replace(txtOFolderPath, txtMFolderPath))
+                    mreader = IO.File.OpenText(modifiedFile)
                     s2 = mreader.ReadToEnd.Trim
                     mreader.Close()
                     s1 = System.Text.RegularExpressions.Regex.Replace(s1.Trim, "\s+", " ")

@@ -40,8 +40,6 @@ Module modCER
         ' -2 marks out of memory and is copied into every count; EditRateChar keeps its previous
         ' value.
         If distanceChar = -2 Then
-            distanceChar = -2
-            distanceChar = -2
             insertionsChar = -2
             deletionsChar = -2
             replacementsChar = -2

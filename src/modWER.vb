@@ -22,8 +22,6 @@ Module modWER
         ' -2 marks out of memory and is copied into every count; EditRateWord keeps its previous
         ' value.
         If distanceWord = -2 Then
-            distanceWord = -2
-            distanceWord = -2
             insertionsWord = -2
             deletionsWord = -2
             replacementsWord = -2
